@@ -268,7 +268,7 @@ Public Class frmMain
             .Columns(0).HeaderText = "קוד"
             ' The id and login columns stay hidden; those values show only in the detail text
             ' boxes.
-            .Columns(0).Width = 0
+            .Columns(0).Width = .Columns(0).MinimumWidth
             .Columns(0).Visible = False
             .Columns(0).ReadOnly = True
 
@@ -285,22 +285,22 @@ Public Class frmMain
             .Columns(3).ReadOnly = False
 
             .Columns(4).HeaderText = "אי-מייל"
-            .Columns(4).Width = 0
+            .Columns(4).Width = .Columns(4).MinimumWidth
             .Columns(4).Visible = False
             .Columns(4).ReadOnly = False
 
             .Columns(5).HeaderText = "שם משתמש"
-            .Columns(5).Width = 0
+            .Columns(5).Width = .Columns(5).MinimumWidth
             .Columns(5).ReadOnly = False
             .Columns(5).Visible = False
 
             .Columns(6).HeaderText = "סיסמא"
-            .Columns(6).Width = 0
+            .Columns(6).Width = .Columns(6).MinimumWidth
             .Columns(6).ReadOnly = False
             .Columns(6).Visible = False
 
             .Columns(7).HeaderText = "הערות"
-            .Columns(7).Width = 0
+            .Columns(7).Width = .Columns(7).MinimumWidth
             .Columns(7).ReadOnly = False
             .Columns(7).Visible = False
 
@@ -320,8 +320,9 @@ Public Class frmMain
 
     Private Sub HatezgPirteyAtar()
         ' Rebinding the grid can raise CellEnter while the caller still holds the connection open,
-        ' hence the state check. The connection is closed at the end in either case.
-        If con.State = ConnectionState.Closed Then con.Open()
+        ' hence the state check. Only a connection opened here is closed at the end.
+        Dim opened As Boolean = con.State = ConnectionState.Closed
+        If opened Then con.Open()
         dsUC.Clear()
 
         sqlUC = "SELECT tblAtar.AtarId, tblAtar.AtarName, tblAtar.UrlAddress, tblAtar.SugAtar, tblAtar.Email, tblAtar.UserName, tblAtar.Sisma, tblAtar.Remark FROM tblAtar WHERE AtarId = " & AtarIdUserChoose
@@ -340,7 +341,7 @@ Public Class frmMain
         MaxRowsUC = dsUC.Tables("AtarChoose").Rows.Count
 
         incDecUC = 0
-        con.Close()
+        If opened Then con.Close()
     End Sub
 
     Private Sub chkSisma_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSisma.CheckedChanged
