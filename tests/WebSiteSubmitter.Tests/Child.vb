@@ -1,0 +1,10 @@
+' The exit test's child process: the program's own start on the data file named in args(0); once
+' frmMain is open it is closed as by the user, the message boxes being answered with OK.
+Module Child
+    Sub Main(args() As String)
+        Ui.DbPath = args(0)
+        Variables.DbSource = "Data Source=" & args(0) & ";"
+        Ui.Later(Sub() Answering(Sub() ProgramForms.frmMain.Close()))
+        Global.WebSiteSubmitter.My.MyApplication.Main(args)
+    End Sub
+End Module
