@@ -642,6 +642,8 @@ Public Class frmMain
             Exit Sub
         End If
 
+        ' -1 means the first row is on screen, so that row is deleted.
+        If incDecM = -1 Then incDecM = 0
         Dim cb As New OleDbCommandBuilder(daM)
 
         dsM.Tables("Messages").Rows(incDecM).Delete()
