@@ -4,7 +4,14 @@ Module Child
     Sub Main(args() As String)
         Ui.DbPath = args(0)
         Variables.DbSource = "Data Source=" & args(0) & ";"
-        Ui.Later(Sub() Answering(Sub() ProgramForms.frmMain.Close()))
+        Ui.Later(Sub()
+                     ' At exit Mono finalizes the forms in no order, and a form finalized after
+                     ' its owned message box's font fails the process; End's exit code is read here.
+                     For Each form As Form In Application.OpenForms
+                         GC.SuppressFinalize(form)
+                     Next
+                     Answering(Sub() ProgramForms.frmMain.Close())
+                 End Sub)
         Global.WebSiteSubmitter.My.MyApplication.Main(args)
     End Sub
 End Module

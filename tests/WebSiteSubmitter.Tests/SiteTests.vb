@@ -112,4 +112,12 @@ Public Class SiteTests
             Assert.Equal(pair.Item2, Clipboard.GetText())
         Next
     End Sub
+
+    <Fact>
+    Sub ShowInBrowser_HandsTheSiteAddressToTheBrowser()
+        Ui.Start(Sites(1))
+        Dim record = RecordingBrowser()
+        Main.btnHatzegUrlBrowser.PerformClick()
+        Assert.Equal("http://site1.example/", Opened(record, 10))
+    End Sub
 End Class

@@ -40,9 +40,9 @@ Module Ui
     End Function
 
     ' Opens the login form as the program's start does; with no stored password it opens frmMain.
-    ' Ads come through the stand-in's port, refused when it is not running.
-    Sub Start(Optional sql As String = "")
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:8642")
+    ' Ads come through adHost as the proxy: by default a closed port, so that there are none.
+    Sub Start(Optional sql As String = "", Optional adHost As String = "http://127.0.0.1:9")
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy(adHost)
         ProgramForms.frmMain = Nothing
         ProgramForms.frmSismatKnisa = Nothing
         NewDatabase(sql)
@@ -66,6 +66,8 @@ Module Ui
                     If answers.Count > 0 Then answers.Dequeue()
                     said.Add(box.Text & ": " & box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
                     Console.WriteLine("MsgBox " & said.Last())
+                    ' Mono finalizes the box at exit against its owner's freed font and fails; spare it.
+                    GC.SuppressFinalize(box)
                     button.PerformClick()
                     Exit For
                 Next
@@ -103,5 +105,27 @@ Module Ui
             Threading.Thread.Sleep(20)
         Loop
         Return condition()
+    End Function
+
+    ' Points $BROWSER, which xdg-open honours, at a script that records the address it is given.
+    Function RecordingBrowser() As String
+        Dim script = IO.Path.GetTempFileName()
+        Dim record = script & ".opened"
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" > " & record & vbLf)
+        StartProcess(New ProcessStartInfo("chmod", "+x " & script)).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", script)
+        Return record
+    End Function
+
+    ' The address that the recording browser was given within seconds, or Nothing.
+    Function Opened(record As String, seconds As Integer) As String
+        WaitFor(Function() IO.File.Exists(record) AndAlso IO.File.ReadAllText(record) <> "", seconds)
+        Return If(IO.File.Exists(record), IO.File.ReadAllText(record).Trim(), Nothing)
+    End Function
+
+    ' Starts a process. The program's System.Diagnostics.Process is its stand-in (stubs/), so the
+    ' real class is taken from its own assembly.
+    Function StartProcess(start As ProcessStartInfo) As Object
+        Return GetType(ProcessStartInfo).Assembly.GetType("System.Diagnostics.Process").GetMethod("Start", {GetType(ProcessStartInfo)}).Invoke(Nothing, {start})
     End Function
 End Module
