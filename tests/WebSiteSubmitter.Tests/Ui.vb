@@ -31,6 +31,7 @@ Module Ui
         End Using
     End Function
 
+    ' SQL that stores count sites, Site1 to SiteN, with every field filled.
     Function Sites(count As Integer) As String
         Dim sql = ""
         For i = 1 To count
@@ -40,7 +41,8 @@ Module Ui
     End Function
 
     ' Opens the login form as the program's start does; with no stored password it opens frmMain.
-    ' Ads come through adHost as the proxy: by default a closed port, so that there are none.
+    ' Ads come through adHost as the proxy: by default a closed port, so that there are none. The
+    ' forms of an earlier test are disposed, since closing frmMain would end the process.
     Sub Start(Optional sql As String = "", Optional adHost As String = "http://127.0.0.1:9")
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy(adHost)
         ProgramForms.frmMain = Nothing
