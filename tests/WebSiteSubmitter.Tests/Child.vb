@@ -2,7 +2,6 @@
 ' frmMain is open it is closed as by the user, the message boxes being answered with OK.
 Module Child
     Sub Main(args() As String)
-        Ui.DbPath = args(0)
         Variables.DbSource = "Data Source=" & args(0) & ";"
         Ui.Later(Sub()
                      ' At exit Mono finalizes the forms in no order, and a form finalized after
