@@ -456,6 +456,7 @@ Public Class frmMain
         dtgSites.Enabled = True
         btnSaveNewAtar.Enabled = False
         btnBitulAddNewAtar.Visible = False
+        Peilut &= "שמר אתר חדש " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
         ds.Clear()
         sql = "SELECT tblAtar.AtarId, tblAtar.AtarName, tblAtar.UrlAddress, tblAtar.SugAtar, tblAtar.Email, tblAtar.UserName, tblAtar.Sisma, tblAtar.Remark FROM tblAtar"
         da = New OleDbDataAdapter(sql, con)
@@ -468,8 +469,6 @@ Public Class frmMain
         ' This triggers the full reload only when the box was not already checked; the grid is
         ' refilled just above in any case.
         chkAll.CheckState = CheckState.Checked
-
-        Peilut &= "שמר אתר חדש " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
 
     End Sub
 
@@ -526,6 +525,7 @@ Public Class frmMain
             txtSearch.Text = ""
             Exit Sub
         End If
+        Peilut &= "מחק אתר קיים " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
 
         str = "אזהרה" & vbCrLf & vbCrLf & "פעולה זו תבצע מחיקה של :" & vbCrLf & txtAtarName.Text & vbCrLf & vbCrLf & "ממסד הנתונים" & vbCrLf & vbCrLf & "האם לבצע את הפעולה"
         marker = MsgBox(str, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "מחיקה")
@@ -545,8 +545,6 @@ Public Class frmMain
             MsgBox("פעולת מחיקת האתר בוטלה", MsgBoxStyle.Exclamation, "ביטול מחיקה")
             txtSearch.Text = txtAtarName.Text
         End If
-
-        Peilut &= "מחק אתר קיים " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
 
     End Sub
 
@@ -710,6 +708,7 @@ Public Class frmMain
         daM.Update(dsM, "Messages")
 
         MsgBox("הודעה חדשה נשמרה בהצלחה", MsgBoxStyle.Information, "שמירה")
+        Peilut &= "שמר הודעה חדשה בנושא " & txtAtarName.Text & " | " & txtSubject.Text & vbCrLf
         dsM.Clear()
 
         sqlM = "SELECT * FROM tblMessage"
@@ -729,8 +728,6 @@ Public Class frmMain
         btnUpdate.Enabled = True
         btnDelete.Enabled = True
 
-
-        Peilut &= "שמר הודעה חדשה בנושא " & txtAtarName.Text & " | " & txtSubject.Text & vbCrLf
 
     End Sub
 

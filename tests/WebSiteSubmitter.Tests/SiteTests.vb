@@ -95,6 +95,24 @@ Public Class SiteTests
     End Sub
 
     <Fact>
+    Sub SessionLog_NamesTheSavedAndDeletedSiteAndTheSavedMessage()
+        Ui.Start(Sites(1))
+        Main.btnAddNewAtar.PerformClick()
+        FillIn("New")
+        Answering(Sub() Main.btnSaveNewAtar.PerformClick())
+        Choose(1)
+        Answering(Sub() Main.btnDelete.PerformClick(), "Yes")
+        Main.btnAddNewMessage.PerformClick()
+        Main.txtSubject.Text = "Subject"
+        Main.txtMessageBody.Text = "Body"
+        Answering(Sub() Main.btnSaveNewMessage.PerformClick())
+        Dim log = GetType(frmMain).GetField("Peilut", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main)
+        Assert.Contains("שמר אתר חדש New | http://New.example/", log)
+        Assert.Contains("מחק אתר קיים New | http://New.example/", log)
+        Assert.Matches("שמר הודעה חדשה בנושא .* \| Subject\r\n", log)
+    End Sub
+
+    <Fact>
     Sub ShowPassword_TogglesTheMask()
         Ui.Start(Sites(1))
         Main.chkSisma.Checked = True
