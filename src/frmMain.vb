@@ -356,19 +356,19 @@ Public Class frmMain
     Private Sub btnEmailCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmailCopy.Click
         txtEmail.SelectAll()
         Clipboard.Clear()
-        Clipboard.SetText(txtEmail.SelectedText)
+        If txtEmail.SelectedText <> "" Then Clipboard.SetText(txtEmail.SelectedText)
     End Sub
 
     Private Sub btnUserNameCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserNameCopy.Click
         txtUserName.SelectAll()
         Clipboard.Clear()
-        Clipboard.SetText(txtUserName.SelectedText)
+        If txtUserName.SelectedText <> "" Then Clipboard.SetText(txtUserName.SelectedText)
     End Sub
 
     Private Sub btnPassWordCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPassWordCopy.Click
         txtPassWord.SelectAll()
         Clipboard.Clear()
-        Clipboard.SetText(txtPassWord.SelectedText)
+        If txtPassWord.SelectedText <> "" Then Clipboard.SetText(txtPassWord.SelectedText)
     End Sub
 
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
@@ -480,6 +480,8 @@ Public Class frmMain
         End If
 
         con.Open()
+        ' Only this table is emptied: the grid is bound to another table of ds.
+        ds.Tables("Idkun")?.Clear()
         ' AtarId is selected so OleDbCommandBuilder can key the generated UPDATE on it.
         sql = "SELECT tblAtar.AtarId, tblAtar.AtarName, tblAtar.UrlAddress, tblAtar.SugAtar, tblAtar.Email, tblAtar.UserName, tblAtar.Sisma, tblAtar.Remark FROM tblAtar WHERE AtarId = " & AtarIdUserChoose
         da = New OleDbDataAdapter(sql, con)
@@ -525,11 +527,11 @@ Public Class frmMain
             txtSearch.Text = ""
             Exit Sub
         End If
-        Peilut &= "מחק אתר קיים " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
 
         str = "אזהרה" & vbCrLf & vbCrLf & "פעולה זו תבצע מחיקה של :" & vbCrLf & txtAtarName.Text & vbCrLf & vbCrLf & "ממסד הנתונים" & vbCrLf & vbCrLf & "האם לבצע את הפעולה"
         marker = MsgBox(str, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "מחיקה")
         If marker = MsgBoxResult.Yes Then
+            Peilut &= "מחק אתר קיים " & txtAtarName.Text & " | " & txtUrlAddress.Text & vbCrLf
             con.Open()
             ds.Clear()
             sql = "DELETE FROM tblAtar WHERE AtarId = " & AtarIdUserChoose
@@ -570,7 +572,7 @@ Public Class frmMain
     Private Sub btnSubjectCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubjectCopy.Click
         txtSubject.SelectAll()
         Clipboard.Clear()
-        Clipboard.SetText(txtSubject.SelectedText)
+        If txtSubject.SelectedText <> "" Then Clipboard.SetText(txtSubject.SelectedText)
     End Sub
 
     Private Sub Nevigate()
@@ -582,7 +584,7 @@ Public Class frmMain
     Private Sub btnMessageCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMessageCopy.Click
         txtMessageBody.SelectAll()
         Clipboard.Clear()
-        Clipboard.SetText(txtMessageBody.SelectedText)
+        If txtMessageBody.SelectedText <> "" Then Clipboard.SetText(txtMessageBody.SelectedText)
     End Sub
 
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
@@ -669,8 +671,8 @@ Public Class frmMain
     Private Sub btnAddNewMessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNewMessage.Click
         btnSaveNewMessage.Enabled = True
         btnAddNewMessage.Enabled = False
-        btnUpdate.Enabled = False
-        btnDelete.Enabled = False
+        btnUpdateMessage.Enabled = False
+        btnDeleteMessage.Enabled = False
         txtMessageId.Clear()
         txtSubject.Clear()
         txtMessageBody.Clear()
@@ -708,7 +710,7 @@ Public Class frmMain
         daM.Update(dsM, "Messages")
 
         MsgBox("הודעה חדשה נשמרה בהצלחה", MsgBoxStyle.Information, "שמירה")
-        Peilut &= "שמר הודעה חדשה בנושא " & txtAtarName.Text & " | " & txtSubject.Text & vbCrLf
+        Peilut &= "שמר הודעה חדשה בנושא " & txtSubject.Text & " | " & txtAtarName.Text & vbCrLf
         dsM.Clear()
 
         sqlM = "SELECT * FROM tblMessage"
@@ -725,8 +727,8 @@ Public Class frmMain
 
         btnSaveNewMessage.Enabled = False
         btnAddNewMessage.Enabled = True
-        btnUpdate.Enabled = True
-        btnDelete.Enabled = True
+        btnUpdateMessage.Enabled = True
+        btnDeleteMessage.Enabled = True
 
 
     End Sub

@@ -51,7 +51,7 @@ Public Class frmSismaUpdate
             'If password is valid
         Else
             'Open Connection
-            con.Open()
+            If con.State = ConnectionState.Closed Then con.Open()
 
             'Clear the dataset
             ds.Clear()

@@ -69,7 +69,7 @@ Public Class SiteTests
 
     <Fact>
     Sub UpdateSite_StoresTheEditAndFiltersToIt_EmptyFieldRefused()
-        Ui.Start(Sites(2))
+        Ui.Start(Sites(10))
         Choose(1)
         Main.txtEmail.Text = ""
         Assert.Equal({"שגיאה: לא הוקלדו נתונים"}, Answering(Sub() Main.btnUpdate.PerformClick()))
@@ -78,6 +78,15 @@ Public Class SiteTests
         Answering(Sub() Main.btnUpdate.PerformClick())
         Assert.Equal("Renamed|other@mail.example", Query("SELECT AtarName || '|' || Email FROM tblAtar WHERE AtarId = 2"))
         Assert.Equal("Renamed", Assert.Single(Listed.Rows.Cast(Of DataRow)).Item("AtarName"))
+
+        ' Two found sites in a row, where the first update leaves the search text as it was.
+        Main.txtSearch.Text = "Site1"
+        For Each row In {0, 1}
+            Choose(row)
+            Main.txtEmail.Text = "new@mail.example"
+            Answering(Sub() Main.btnUpdate.PerformClick())
+        Next
+        Assert.Equal("Site1|Site10", Query("SELECT group_concat(AtarName, '|') FROM tblAtar WHERE Email = 'new@mail.example'"))
     End Sub
 
     <Fact>
@@ -109,7 +118,7 @@ Public Class SiteTests
         Dim log = GetType(frmMain).GetField("Peilut", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main)
         Assert.Contains("שמר אתר חדש New | http://New.example/", log)
         Assert.Contains("מחק אתר קיים New | http://New.example/", log)
-        Assert.Matches("שמר הודעה חדשה בנושא .* \| Subject\r\n", log)
+        Assert.Contains("שמר הודעה חדשה בנושא Subject | ", log)
     End Sub
 
     <Fact>
@@ -128,6 +137,14 @@ Public Class SiteTests
                           (Main.btnSubjectCopy, Main.txtSubject.Text), (Main.btnMessageCopy, Main.txtMessageBody.Text)}
             pair.Item1.PerformClick()
             Assert.Equal(pair.Item2, Clipboard.GetText())
+        Next
+
+        ' Empty boxes, as after add new site and clear form, leave the clipboard empty.
+        Main.btnAddNewAtar.PerformClick()
+        Main.btnClearForm.PerformClick()
+        For Each button In {Main.btnEmailCopy, Main.btnUserNameCopy, Main.btnPassWordCopy, Main.btnSubjectCopy, Main.btnMessageCopy}
+            button.PerformClick()
+            Assert.Equal("", Clipboard.GetText())
         Next
     End Sub
 
