@@ -511,7 +511,8 @@ Public Class frmMain
         Dim str As String
 
         con.Open()
-        ds.Clear()
+        ' Only this table is emptied, so the grid keeps its rows if the user answers No.
+        ds.Tables("CheckBforeDelete")?.Clear()
         sql = "SELECT tblAtar.AtarId, tblAtar.AtarName, tblAtar.UrlAddress, tblAtar.SugAtar, tblAtar.Email, tblAtar.UserName, tblAtar.Sisma, tblAtar.Remark FROM tblAtar"
         da = New OleDbDataAdapter(sql, con)
         da.Fill(ds, "CheckBforeDelete")

@@ -92,9 +92,10 @@ Public Class SiteTests
     <Fact>
     Sub DeleteSite_NoKeeps_YesDeletes_LastOneRefused()
         Ui.Start(Sites(2))
-        Choose(1)
+        Main.txtSearch.Text = "Site2"
         Answering(Sub() Main.btnDelete.PerformClick(), "No")
         Assert.Equal(2L, Query("SELECT COUNT(*) FROM tblAtar"))
+        Assert.Equal("Site2", Assert.Single(Listed.Rows.Cast(Of DataRow)).Item("AtarName"))
         Dim said = Answering(Sub() Main.btnDelete.PerformClick(), "Yes")
         Assert.Equal("מחיקה: המחיקה בוצעה בהצלחה", said.Last())
         Assert.Equal("Site1", Query("SELECT AtarName FROM tblAtar"))
