@@ -95,7 +95,6 @@ Public Class frmMain
         str &= "עולם הדוגמאות" & vbCrLf
         str &= "https://www.submitter-site.example/websubmitter" & vbCrLf
         str &= "info@submitter-site.example" & vbCrLf
-        str = If(str Is Nothing, "", str)
 
         ' End follows and terminates the process as soon as this message box is closed.
         MsgBox(str, MsgBoxStyle.Information Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, "יציאה")
@@ -309,9 +308,7 @@ Public Class frmMain
 
     Private Sub dtgSites_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgSites.CellEnter
         Dim curRow As Integer
-        Dim Col As Integer
         curRow = dtgSites.CurrentRow.Index
-        Col = 0
 
         ' Column 0 is the hidden AtarId. Update and delete act on the id stored here.
         AtarIdUserChoose = dtgSites.Item(0, curRow).Value.ToString()
